@@ -1,0 +1,15 @@
+Namespace My
+    ' Starts the program through My.Application with frmMain as the main form.
+    Partial Friend Class MyApplication
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
+        End Sub
+
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.ZnamkySpace.frmMain
+        End Sub
+    End Class
+End Namespace
