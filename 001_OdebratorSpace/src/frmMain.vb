@@ -22,7 +22,7 @@ Public Class frmMain
     ''' </summary>
     Private defDir As String, defVer As String, appFile As String, regPath As String
     Private NR As String = vbLf & vbCr
-    Private ZJShareMem As New mySharedMemory
+    Private ZJShareMem As New SharedMemory
     ''' <summary>
     ''' appByte is the total size of the existing database files, and 0 hides every backup control.
     ''' freeByte is the free space on the drive of the backup folder.
@@ -446,7 +446,7 @@ Public Class frmMain
             lblLingua.Text = "Klikněte na Pokračovat"
             ' Welcome stránka
             lblWelcomeHead.Text = "Vítejte do odinstalace programu ObvoZo " & appName
-            lblWelcomeInfo.Text = "Software Kalendář verze " & defVer & " bude odebrán z umístění:"
+            lblWelcomeInfo.Text = "Software " & appName & " verze " & defVer & " bude odebrán z umístění:"
             lblWelcomeNote.Text = "Prosím ukončete všechny spuštěné instance softwaru " & appName & " před pokračováním jeho odebrání."
             lblWelcomeNext.Text = "Klikněte na tlačítko POKRAČOVAT v odinstalaci."
             ' Option stránka
@@ -482,7 +482,7 @@ Public Class frmMain
             lblLingua.Text = "Click  Next  to  continue"
             ' Welcome stránka
             lblWelcomeHead.Text = "Welcome to the ObvoZo " & appName & " Setup program "
-            lblWelcomeInfo.Text = "Setup will remove the software Kalendář version " & defVer & " from:"
+            lblWelcomeInfo.Text = "Setup will remove the software " & appName & " version " & defVer & " from:"
             lblWelcomeNote.Text = "Please exit all running instances of software " & appName & "  before you will continue uninstalling."
             lblWelcomeNext.Text = "Click on button NEXT to continue with the Setup."
             ' Option stránka
