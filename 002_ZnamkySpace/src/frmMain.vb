@@ -45,7 +45,7 @@ Public Class frmMain
 
         ' Must be set before any routine builds a multi-line message.
         NR = vbNewLine
-        Cesta = Application.StartupPath & "\" & "Marks.xml"
+        Cesta = Path.Combine(Application.StartupPath, "Marks.xml")
         DS = New MarksDataSet
         ' On a first run there is no file, so the data set stays empty and LoadUser disables
         ' everything except adding a user.
@@ -876,9 +876,9 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
     'Return file/folder name from "dirPath"
     Public Function GetName(ByRef dPath As String) As String
         If dPath = "" Then Return ""
-        ' The file or folder name is the text after the last backslash: "C:\data\Marks.xml" gives
+        ' The file or folder name is the text after the last separator: "C:\data\Marks.xml" gives
         ' "Marks.xml".
-        Dim Temp() As String = Split(dPath, "\")
+        Dim Temp() As String = dPath.Split("\"c, "/"c)
         GetName = Temp(UBound(Temp))
     End Function
     'Return path from "dirPath" with or without "\" end sign
