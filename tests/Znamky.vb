@@ -29,7 +29,7 @@ Public MustInherit Class ZnamkyTest
         Return f
     End Function
 
-    Protected Shared Sub WriteMarks(ByVal fileName As String, ByVal entries() As String)
+    Friend Shared Sub WriteMarks(ByVal fileName As String, ByVal entries() As String)
         Dim DS As New MarksDataSet
         For Each entry As String In entries
             Dim parts() As String = entry.Split("/"c)
@@ -51,7 +51,7 @@ Public MustInherit Class ZnamkyTest
     ''' What a Marks.xml holds, one "user/year/subject:mark,mark" a subject (or a shorter entry for
     ''' a user or year with nothing under it).
     ''' </summary>
-    Protected Shared Function ReadMarks(ByVal fileName As String) As String()
+    Friend Shared Function ReadMarks(ByVal fileName As String) As String()
         Dim DS As New MarksDataSet
         DS.ReadXml(fileName)
         Dim all As New List(Of String)
