@@ -102,6 +102,10 @@ Public MustInherit Class UninstallTest
             If Not running.HasExited Then running.Kill()
             running.WaitForExit()
         Next
+        ' A killed uninstaller leaves its message in the shared memory.
+        Dim memory As New ZnamkySpace.SharedMemory
+        memory.Open("NORNENEX")
+        memory.ResetMemory()
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(RegPath, False)
         Directory.Delete(Root, True)
     End Sub

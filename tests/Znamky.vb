@@ -9,7 +9,7 @@ Public MustInherit Class ZnamkyTest
     Implements IDisposable
 
     Protected ReadOnly Cesta As String = Path.Combine(Application.StartupPath, "Marks.xml")
-    Protected ReadOnly Me_ As String = UCase$(Environment.UserName)
+    Protected ReadOnly SystemUser As String = UCase$(Environment.UserName)
 
     Protected Sub New()
         File.Delete(Cesta)
@@ -76,6 +76,13 @@ Public MustInherit Class ZnamkyTest
 
     Protected Shared Sub SelectSubject(ByVal f As frmMain, ByVal subject As String)
         f.lvwMain.Items.Cast(Of ListViewItem).First(Function(i) i.Text = subject).Selected = True
+    End Sub
+
+    ''' <summary>
+    ''' Raises an event of the list as a user's key, double click or edit does.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal f As frmMain, ByVal method As String, ByVal e As EventArgs)
+        GetType(ListView).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lvwMain, {e})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -10,9 +10,9 @@ Public Class ZnamkyJobs
 
     <Fact>
     Public Sub Start_ShowsSystemUsersLastYearWithMarksAndAverages()
-        Dim f = Start("Adam/25-26/Fyzika:3", Me_ & "/24-25/Dějepis:5", Me_ & "/25-26/Matematika:1,2", Me_ & "/25-26/Chemie:", "Zora/25-26/Biologie:4")
+        Dim f = Start("Adam/25-26/Fyzika:3", SystemUser & "/24-25/Dějepis:5", SystemUser & "/25-26/Matematika:1,2", SystemUser & "/25-26/Chemie:", "Zora/25-26/Biologie:4")
         Assert.Equal("Známky 1.0", f.Text)
-        Assert.Equal("Uživatel: " & Me_, f.mnuUser.Text)
+        Assert.Equal("Uživatel: " & SystemUser, f.mnuUser.Text)
         Assert.Equal("Ročník: 25-26", f.mnuYear.Text)
         Assert.Equal({"Matematika|1, 2, |1-2", "Chemie|"}, Rows(f))
     End Sub
@@ -79,8 +79,7 @@ Public Class ZnamkyJobs
             f.miSubjectRename.PerformClick()
         End Using
         SelectSubject(f, "Chemie")
-        Dim edit = GetType(ListView).GetMethod("OnAfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        edit.Invoke(f.lvwMain, {New LabelEditEventArgs(0, "Biologie")})
+        Raise(f, "OnAfterLabelEdit", New LabelEditEventArgs(0, "Biologie"))
         Using New Dialogs("Yes")
             f.miSubjectRemove.PerformClick()
         End Using
@@ -101,10 +100,10 @@ Public Class ZnamkyJobs
             f.ciAddMark.PerformClick()
         End Using
         Using New Dialogs("4")
-            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lvwMain, {EventArgs.Empty})
+            Raise(f, "OnDoubleClick", EventArgs.Empty)
         End Using
         Using New Dialogs("5")
-            GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lvwMain, {New KeyEventArgs(Keys.Insert)})
+            Raise(f, "OnKeyUp", New KeyEventArgs(Keys.Insert))
         End Using
         Assert.Equal({"Chemie|1, 2, 3, 4, 5, |3"}, Rows(f))
         Using New Dialogs("Yes")
@@ -117,7 +116,7 @@ Public Class ZnamkyJobs
         End Using
         SelectSubject(f, "Chemie")
         Using New Dialogs("Yes")
-            GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lvwMain, {New KeyEventArgs(Keys.Delete)})
+            Raise(f, "OnKeyUp", New KeyEventArgs(Keys.Delete))
         End Using
         Assert.Equal({"Chemie|1, 2, |1-2"}, Rows(f))
     End Sub

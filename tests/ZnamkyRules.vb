@@ -52,7 +52,7 @@ Public Class ZnamkyRules
         SelectSubject(f, "Fyzika")
         Dim edit As New LabelEditEventArgs(1, "chemie")
         Using d As New Dialogs("OK")
-            GetType(ListView).GetMethod("OnAfterLabelEdit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.lvwMain, {edit})
+            Raise(f, "OnAfterLabelEdit", edit)
             Assert.Equal({"Předmět již existuje."}, d.Seen)
         End Using
         Assert.True(edit.CancelEdit)
