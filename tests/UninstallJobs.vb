@@ -40,6 +40,9 @@ Public Class UninstallJobs
         database.LastWriteTimeUtc = Date.UtcNow.AddHours(-1)
         Dim znamky As Process = Run(Path.Combine(Install, "Znamky.exe"), "")
         Assert.True(WaitFor(Function() Shows("Známky 1.0")))
+        ' Both windows open in the middle of the screen: Známky goes to a corner, where it covers
+        ' none of the wizard's buttons even when it comes to the top.
+        Xdo("windowmove " & Window("Známky 1.0") & " 0 0")
         Start()
         Assert.True(WaitFor(Function() Shows(Title)))
         Click("Next")

@@ -72,14 +72,17 @@ Public MustInherit Class UninstallTest
     End Function
 
     ''' <summary>
-    ''' The visible window named text. xdotool matches bytes, so other than plain letters its
-    ''' pattern takes any run, and the names found are compared whole.
+    ''' The visible window named text, waited for. xdotool matches bytes, so other than plain
+    ''' letters its pattern takes any run, and the names found are compared whole.
     ''' </summary>
     Protected Shared Function Window(ByVal text As String) As String
         Dim pattern As String = "^" & Regex.Replace(text, "[^A-Za-z0-9 ]+", ".*") & "$"
-        For Each id As String In Xdo("search --onlyvisible --name """ & pattern & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-            If Xdo("getwindowname " & id).TrimEnd(ChrW(10)) = text Then Return id
-        Next
+        Dim found As String = Nothing
+        WaitFor(Function()
+                    found = Xdo("search --onlyvisible --name """ & pattern & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault(Function(id) Xdo("getwindowname " & id).TrimEnd(ChrW(10)) = text)
+                    Return found IsNot Nothing
+                End Function)
+        If found IsNot Nothing Then Return found
         Throw New Xunit.Sdk.XunitException("No window shows " & text)
     End Function
 
