@@ -64,8 +64,16 @@ Public Class ZnamkyJobs
             f.miYearRemove.PerformClick()
         End Using
         Assert.Equal("Ročník: 25-26", f.mnuYear.Text)
+        Using New Dialogs("Yes")
+            f.miYearRemove.PerformClick()
+        End Using
+        ' With no year left there is no year to rename.
+        Using d As New Dialogs("22-23")
+            f.miYearRename.PerformClick()
+            Assert.Equal(1, d.Left)
+        End Using
         f.Close()
-        Assert.Equal({"Adam/24-25/Fyzika:1", "Eva/25-26"}, ReadMarks(Cesta))
+        Assert.Equal({"Adam/24-25/Fyzika:1", "Eva"}, ReadMarks(Cesta))
     End Sub
 
     <Fact>
@@ -82,6 +90,11 @@ Public Class ZnamkyJobs
         Raise(f, "OnAfterLabelEdit", New LabelEditEventArgs(0, "Biologie"))
         Using New Dialogs("Yes")
             f.miSubjectRemove.PerformClick()
+        End Using
+        ' With no subject selected there is none to rename.
+        Using d As New Dialogs("Chemie")
+            f.miSubjectRename.PerformClick()
+            Assert.Equal(1, d.Left)
         End Using
         Assert.Equal({"Fyzika 2|"}, Rows(f))
         f.Close()
@@ -152,7 +165,7 @@ Public Class ZnamkyJobs
         End Using
         Assert.Equal({"Dějepis|4, |4"}, Rows(f))
         f.Close()
-        Assert.Equal({"Eva/25-26/Chemie:1,2", "Eva/25-26/Fyzika:3", "Petr/24-25/Dějepis:4"}, ReadMarks(Cesta))
+        Assert.Equal({"Eva/25-26/Chemie:1,2,2", "Eva/25-26/Fyzika:3", "Petr/24-25/Dějepis:4"}, ReadMarks(Cesta))
         Directory.Delete(other, True)
     End Sub
 
@@ -160,8 +173,9 @@ Public Class ZnamkyJobs
     Public Sub AddDatabase_ImportsOldZnamkyDatIntoAskedUserAndYear()
         Dim old = Path.Combine(Path.GetTempPath(), "ZnamkyOld")
         Directory.CreateDirectory(old)
-        Dim records As New List(Of String) From {"""Matematika"",2,""1"",""2-""", """Fyzika"",1,""3"""}
-        records.AddRange(Enumerable.Repeat("""nic"",0", 10))
+        ' The second Matematika is in the year already: it is left out, and so is its mark.
+        Dim records As New List(Of String) From {"""Matematika"",2,""1"",""2-""", """Fyzika"",1,""3""", """Matematika"",1,""5"""}
+        records.AddRange(Enumerable.Repeat("""nic"",0", 9))
         File.WriteAllLines(Path.Combine(old, "Znamky.dat"), records)
         Dim f = Start("Eva/25-26/Chemie:1")
         Using d As New Dialogs(Path.Combine(old, "Znamky.dat"), "Petr", "24-25", "Yes", "OK")

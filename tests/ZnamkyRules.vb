@@ -89,6 +89,31 @@ Public Class ZnamkyRules
     End Sub
 
     <Fact>
+    Public Sub AddDatabase_OldFileNotImportedWithoutUserOrYear()
+        Dim old = Path.Combine(Path.GetTempPath(), "ZnamkyOld")
+        Directory.CreateDirectory(old)
+        File.WriteAllLines(Path.Combine(old, "Znamky.dat"), Enumerable.Repeat("""nic"",0", 12))
+        Dim f = Start("Eva/25-26/Chemie:1")
+        ' A new user, and the year prompt left empty.
+        Using d As New Dialogs(Path.Combine(old, "Znamky.dat"), "Petr", "", "Yes", "OK")
+            f.miDatabase.PerformClick()
+            Assert.Equal(2, d.Left)
+        End Using
+        Using New Dialogs("Yes")
+            f.miUserRemove.PerformClick()
+        End Using
+        Using New Dialogs("Yes")
+            f.miUserRemove.PerformClick()
+        End Using
+        ' No user left, and the user prompt left empty.
+        Using d As New Dialogs(Path.Combine(old, "Znamky.dat"), "", "24-25", "Yes", "OK")
+            f.miDatabase.PerformClick()
+            Assert.Equal(3, d.Left)
+        End Using
+        Directory.Delete(old, True)
+    End Sub
+
+    <Fact>
     Public Sub AddDatabase_TheOpenFileItselfRefusedWithWarning()
         Dim f = Start("Eva/25-26/Chemie:1")
         Using d As New Dialogs(Cesta, "OK")

@@ -155,6 +155,8 @@ Public Class frmMain
         lvwMain.Items.Clear()
         mnuUser.Text = "Uživatel"
         miUserSwitch.DropDownItems.Clear()
+        ' With no user left none is active, so nothing acts on a removed one.
+        activeUser = Nothing
         For Each rUser As DataRow In DS.Tables("tbUser").Rows
             eUser = rUser
             Dim user As New ToolStripMenuItem
@@ -273,6 +275,8 @@ Public Class frmMain
         lvwMain.Items.Clear()
         mnuYear.Text = "Ročník"
         miYearSwitch.DropDownItems.Clear()
+        ' With no year none is active, so nothing acts on another user's year.
+        activeYear = Nothing
         ' Only the active user's years are listed, taken through the user-to-year relation.
         For Each rYear As DataRow In activeUser.GetChildRows("tbUser_tbYear")
             eYear = rYear
@@ -291,6 +295,7 @@ Public Class frmMain
         Next
         miYearSwitch.Enabled = Enabled
         miYearRemove.Enabled = Enabled
+        miYearRename.Enabled = Enabled
         mnuSubject.Enabled = Enabled
         mnuMark.Enabled = Enabled
         lvwMain.Enabled = Enabled
@@ -375,6 +380,7 @@ Public Class frmMain
         ' Subject and mark actions start disabled and are enabled again only by a selection in the
         ' list.
         miSubjectRemove.Enabled = False
+        miSubjectRename.Enabled = False
         ciRemoveSubject.Enabled = False
         ciAddMark.Enabled = False
         ciRemoveMark.Enabled = False
@@ -614,6 +620,7 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
         ' follow whether an item is selected.
         Dim selected As Boolean = e.IsSelected
         miSubjectRemove.Enabled = selected
+        miSubjectRename.Enabled = selected
         mnuMark.Enabled = selected
         ciRemoveSubject.Enabled = selected
         ciAddMark.Enabled = selected
@@ -697,27 +704,31 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
         Dim Predmet As String = ""
         Dim Znamka As String = ""
         Dim Pocet As Integer
-        ' File number 1 is used for the whole read and closed after the loop.
+        ' File number 1 is used for the whole read and closed after the loop, also when a read
+        ' fails.
         FileOpen(1, DataFullName, OpenMode.Input)
-        ' The old format is read as twelve records, each a subject name followed by a mark count
-        ' and then that many marks.
-        For i As Integer = 0 To 11
-            Input(1, Predmet)
-            Input(1, Pocet)
-            ' A subject name of "nic" is skipped without creating a subject.
-            If Predmet <> "nic" And IsNumeric(Pocet) Then
-                ' Only subjects not yet in the active year are created, together with their marks.
-                If Not existSubject(Predmet) Then
-                    Dim newSubject As DataRow
-                    newSubject = DS.Tables("tbSubject").NewRow
-                    newSubject("syID") = activeYear("yID")
-                    newSubject("sSubject") = Predmet
-                    DS.Tables("tbSubject").Rows.Add(newSubject)
+        Try
+            ' The old format is read as twelve records, each a subject name followed by a mark count
+            ' and then that many marks.
+            For i As Integer = 0 To 11
+                Input(1, Predmet)
+                Input(1, Pocet)
+                ' A subject name of "nic" is skipped without creating a subject.
+                If Predmet <> "nic" And IsNumeric(Pocet) Then
+                    ' Only subjects not yet in the active year are created, together with their marks;
+                    ' the marks of one that exists are read and left out.
+                    Dim newSubject As DataRow = Nothing
+                    If Not existSubject(Predmet) Then
+                        newSubject = DS.Tables("tbSubject").NewRow
+                        newSubject("syID") = activeYear("yID")
+                        newSubject("sSubject") = Predmet
+                        DS.Tables("tbSubject").Rows.Add(newSubject)
+                    End If
 
                     If Pocet > 0 Then
                         For q As Integer = 1 To Pocet
                             Input(1, Znamka)
-                            If IsThisMark(Znamka) Then
+                            If IsThisMark(Znamka) And newSubject IsNot Nothing Then
                                 Dim importNew As DataRow = DS.Tables("tbMark").NewRow
                                 ' The marks take the subject's sID as it stands once the subject
                                 ' row has been added to the table.
@@ -728,10 +739,11 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
                         Next
                     End If
                 End If
-            End If
-        Next
+            Next
+        Finally
+            FileClose(1)
+        End Try
         ' Reloading afterwards shows the imported subjects under the user that LoadUser selects.
-        FileClose(1)
         '--------------
         LoadUser()
 
@@ -815,20 +827,22 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
                         DS.Tables("tbSubject").Rows.Add(mSubject)
                     End If
 
-                    ' A mark is copied only if the target subject has no mark with the same text,
-                    ' so repeated marks are merged into one.
+                    ' A mark is copied only if the target subject has no mark with the same text
+                    ' left; each target mark stands for one source mark.
+                    Dim mMarks As New ArrayList(mSubject.GetChildRows("tbSubject_tbMark"))
                     For Each rMark As DataRow In rSubject.GetChildRows("tbSubject_tbMark")
                         Dim mhit As Boolean = False
                         Dim mMark As DataRow
-                        ' The target's marks are queried again for each source mark, so a mark
-                        ' just added counts; source marks 1, 1, 2 into an empty subject give 1, 2.
-                        For Each rM As DataRow In mSubject.GetChildRows("tbSubject_tbMark")
+                        ' Only the target's marks from before the merge are looked at, and a matched
+                        ' one is taken out; source marks 1, 1, 2 into a subject with 1 give 1, 1, 2.
+                        For Each rM As DataRow In mMarks
                             If LCase$(rM("mMark").ToString) = LCase$(rMark("mMark").ToString) Then
                                 mhit = True
                                 mMark = rM
                                 Exit For
                             End If
                         Next
+                        If mhit Then mMarks.Remove(mMark)
                         If Not mhit Then
                             mMark = DS.Tables("tbMark").NewRow
                             mMark("msID") = mSubject("sID")
@@ -865,12 +879,11 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
 
         Try
             If NewFile.Exists Then NewFile.Delete()
+            KillFile = True
         Catch ex As Exception
             ' When Info is True a failed delete is reported in a message box instead of raising
-            ' the exception.
+            ' the exception; either way it returns False.
             If Info Then MsgBox(ex.Message, MsgBoxStyle.Exclamation, ex.Source)
-        Finally
-            KillFile = True
         End Try
     End Function
     'Return file/folder name from "dirPath"
