@@ -132,8 +132,14 @@ Public Class UninstallJobs
         Assert.True(WaitFor(Function() Shows("  Welcome  ") And Shows("Back")))
         Click("Back")
         Assert.True(WaitFor(Function() Shows("  Language  ") And Not Shows("Back")))
-        ' The Options tab's header.
+        ' The Uninstallation tab's header: no jump over the options.
+        Click(Title, 280, 11)
+        Assert.False(WaitFor(Function() Shows("  Uninstallation  "), 2))
+        ' The Options tab's header: past the welcome page, so a running Známky is told to end.
         Click(Title, 195, 11)
         Assert.True(WaitFor(Function() Shows("  Options  ") And Shows("Uninstall") And Shows("Back")))
+        Dim memory As New ZnamkySpace.SharedMemory
+        memory.Open("NORNENEX")
+        Assert.Equal("NORNENEX:Znamky:EXIT", memory.Peek())
     End Sub
 End Class

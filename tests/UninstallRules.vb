@@ -29,6 +29,27 @@ Public Class UninstallRules
     End Sub
 
     <Fact>
+    Public Sub Uninstall_WhenTheBackupFails_SaysNotRemoved()
+        ZnamkyTest.WriteMarks(Path.Combine(Install, "Marks.xml"), {"Eva/25-26/Chemie:1"})
+        Start()
+        Assert.True(WaitFor(Function() Shows(Title)))
+        Click("Next")
+        Click("Next")
+        Click("I want backup database files to this destination:")
+        Click("Browse...")
+        Click("Browse For Folder", 100, 102)
+        Click("OK")
+        ' The chosen folder, HOME, is gone when the backup starts.
+        Directory.Delete(Home, True)
+        Click("Uninstall")
+        Assert.True(WaitFor(Function() Shows("Click on button END.")))
+        Dim text As String = Log()
+        Assert.Contains("Software Známky was not removed completely.", text)
+        Assert.DoesNotContain("was removed from your computer", text)
+        Assert.True(File.Exists(Path.Combine(Install, "Znamky.exe")))
+    End Sub
+
+    <Fact>
     Public Sub Options_WithoutDatabases_HidesTheirChoices()
         Start()
         Assert.True(WaitFor(Function() Shows(Title)))

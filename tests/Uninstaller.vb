@@ -92,6 +92,21 @@ Public MustInherit Class UninstallTest
     End Sub
 
     ''' <summary>
+    ''' The uninstall page's log, copied from its text box (its window keeps its first text) and read
+    ''' back from the clipboard by xclip.
+    ''' </summary>
+    Protected Shared Function Log() As String
+        Click("Copyright © 1997-2006  Tornetia Zenravel", 20, 20)
+        Xdo("key ctrl+a ctrl+c")
+        Threading.Thread.Sleep(300)
+        Using xclip As Process = Process.Start(New ProcessStartInfo("xclip", "-o -selection clipboard") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim text As String = xclip.StandardOutput.ReadToEnd()
+            xclip.WaitForExit()
+            Return text
+        End Using
+    End Function
+
+    ''' <summary>
     ''' Asks the wizard's window to close, as its close box does.
     ''' </summary>
     Protected Shared Sub CloseWindow(ByVal text As String)

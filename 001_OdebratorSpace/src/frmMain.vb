@@ -21,7 +21,7 @@ Public Class frmMain
     ''' the uninstall registry key derived from appFile.
     ''' </summary>
     Private defDir As String, defVer As String, appFile As String, regPath As String
-    Private NR As String = vbLf & vbCr
+    Private NR As String = vbCrLf
     Private ZJShareMem As New SharedMemory
     ''' <summary>
     ''' appByte is the total size of the existing database files, and 0 hides every backup control.
@@ -76,7 +76,7 @@ Public Class frmMain
             FileCopy(System.Windows.Forms.Application.ExecutablePath, tempDir)
             Dim myProcess As New System.Diagnostics.Process
             With myProcess.StartInfo
-                .WorkingDirectory = tempDir
+                .WorkingDirectory = Strings.Left(SysTempDir, Answer)
                 .FileName = tempDir
                 defDir = GetPath(System.Windows.Forms.Application.ExecutablePath)
                 ' This is the "/" prefix that is stripped on the second start.
@@ -378,8 +378,8 @@ Public Class frmMain
     End Function
 
     Private Sub SwitchPage(ByVal setPge As Integer)
-        ' Only a forward move out of the welcome page posts the exit message to the shared memory.
-        If setPge > defPge And defPge = 1 Then ZJShareMem.Put("NORNENEX:" & appFile & ":EXIT")
+        ' Only a forward move past the welcome page posts the exit message to the shared memory.
+        If setPge > 1 And defPge <= 1 Then ZJShareMem.Put("NORNENEX:" & appFile & ":EXIT")
         defPge = setPge
         ' If called from TabControl_Selecting, EnableSwitch is already True and the tab is already
         ' changing, so SelectedIndex is not set. Otherwise, setting it raises Selecting, which
@@ -397,11 +397,12 @@ Public Class frmMain
 
     ''' <summary>
     ''' Clicking a tab directly goes through SwitchPage so the buttons stay in step. Once the
-    ''' uninstall page is reached, tab changes are refused.
+    ''' uninstall page is reached, tab changes are refused, and so is a jump to it that passes over
+    ''' the options page.
     ''' </summary>
     Private Sub TabControl_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl.Selecting
         If EnableSwitch = False Then
-            If defPge = 3 Then
+            If defPge = 3 Or (TabControl.SelectedIndex = 3 And defPge < 2) Then
                 e.Cancel = True
             Else
                 EnableSwitch = True
@@ -576,14 +577,19 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Runs on the UI thread after Uninstall returns. Setting Konec to 1 lets End close the form
-    ''' without a question.
+    ''' Runs on the UI thread after Uninstall returns or stops on an error, which it then shows in
+    ''' place of the removal message. Setting Konec to 1 lets End close the form without a question.
     ''' </summary>
     Private Sub bgwInstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
         ' Reset shared memory
         ZJShareMem.ResetMemory()
-        AddText(IIf(defLge, "Software " & appName & " byl odstraněn z Vašeho počítače.", Nothing) & _
-                IIf(defLge = False, "Software " & appName & " was removed from your computer.", Nothing))
+        If e.Error IsNot Nothing Then
+            AddText(e.Error.Message & NR & NR & IIf(defLge, "Software " & appName & " nebyl odstraněn celý.", Nothing) & _
+                    IIf(defLge = False, "Software " & appName & " was not removed completely.", Nothing))
+        Else
+            AddText(IIf(defLge, "Software " & appName & " byl odstraněn z Vašeho počítače.", Nothing) & _
+                    IIf(defLge = False, "Software " & appName & " was removed from your computer.", Nothing))
+        End If
         SetText(IIf(defLge, "Klikněte na tlačítko KONEC.", Nothing) & _
                 IIf(defLge = False, "Click on button END.", Nothing))
         btnNext.Enabled = True : Konec = 1
@@ -643,12 +649,12 @@ Public Class frmMain
         If IsDir(shortAllUsers) Then
             For i = 0 To UBound(sFiles)
                 If LCase(sFiles(i).Extension) = "exe" Then
-                    ' Entry 0 maps to the appName shortcut. The last entry maps to the uninstall
-                    ' shortcut, trying the Czech name first and then the English one. Any other
-                    ' exe maps to its own name.
+                    ' Entry 0 maps to the appName shortcut. The Uninstall.exe entry that Load adds
+                    ' maps to the uninstall shortcut, trying the Czech name first and then the
+                    ' English one. Any other exe maps to its own name.
                     Select Case i
                         Case 0 : shortFile = appName
-                        Case UBound(sFiles)
+                        Case Array.FindIndex(sFiles, Function(f) f.Name = "Uninstall" And f.Extension = "exe")
                             shortFile = "Odebrat " & appName
                             If Not IsFile(shortAllUsers & "\" & shortFile & ".lnk") Then shortFile = "Uninstall " & appName
                         Case Else : shortFile = sFiles(i).Name
