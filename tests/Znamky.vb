@@ -89,6 +89,9 @@ Public MustInherit Class ZnamkyTest
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             open.Dispose()
         Next
+        ' Lets the display take the closed windows down; left up, the uninstaller's tests would find
+        ' and click their buttons.
+        Application.DoEvents()
         File.Delete(Cesta)
     End Sub
 End Class
