@@ -99,10 +99,8 @@ Public Class ZnamkyRules
             f.miDatabase.PerformClick()
             Assert.Equal(2, d.Left)
         End Using
-        Using New Dialogs("Yes")
+        Using New Dialogs("Yes", "Yes")
             f.miUserRemove.PerformClick()
-        End Using
-        Using New Dialogs("Yes")
             f.miUserRemove.PerformClick()
         End Using
         ' No user left, and the user prompt left empty.

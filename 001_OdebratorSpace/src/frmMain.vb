@@ -76,7 +76,7 @@ Public Class frmMain
             FileCopy(System.Windows.Forms.Application.ExecutablePath, tempDir)
             Dim myProcess As New System.Diagnostics.Process
             With myProcess.StartInfo
-                .WorkingDirectory = Strings.Left(SysTempDir, Answer)
+                .WorkingDirectory = GetPath(tempDir)
                 .FileName = tempDir
                 defDir = GetPath(System.Windows.Forms.Application.ExecutablePath)
                 ' This is the "/" prefix that is stripped on the second start.
