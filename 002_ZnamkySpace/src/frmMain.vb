@@ -37,11 +37,10 @@ Public Class frmMain
     'When the form loads initialize form variables.
     Public Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         '...Get version number:
-        ' This gets the version infomation
+        ' This gets the version information
         Dim FileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly.Location)
-        ' Dispays the Assembly version
+        ' Displays the file version
         Me.Text = "Známky " & FileVersionInfo.FileMajorPart & "." & FileVersionInfo.FileMinorPart
-        FileVersionInfo = Nothing
 
         ' Must be set before any routine builds a multi-line message.
         NR = vbNewLine
@@ -283,7 +282,7 @@ Public Class frmMain
             Dim year As New ToolStripMenuItem
             year.Text = eYear("yYear").ToString
             miYearSwitch.DropDownItems.Add(year)
-            AddHandler year.Click, AddressOf YearUser_Click
+            AddHandler year.Click, AddressOf SwitchYear_Click
             ' Unlike LoadUser there is no preference for a default name; with no requested name
             ' the last year read becomes active.
             If LCase$(SelectYear) = LCase$(year.Text) Then
@@ -313,7 +312,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub YearUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SwitchYear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         LoadYear(CType(sender, ToolStripMenuItem).Text)
     End Sub
 
@@ -398,11 +397,10 @@ Public Class frmMain
             subItem.SubItems.Add("")
             For Each rMark As DataRow In rSubject.GetChildRows("tbSubject_tbMark")
                 Dim Znam As String = rMark("mMark").ToString
-                Dim Numb As Single = getMarkNum(Znam)
                 ' Marks are listed in the order the relation returns them, each followed by a
                 ' comma and space, for example "1, 2+, ".
                 subItem.SubItems(1).Text = subItem.SubItems(1).Text & Znam & ", "
-                Total += Numb
+                Total += getMarkNum(Znam)
             Next
 
             ' The average is the sum of the numeric values divided by the number of marks; with no
@@ -415,7 +413,7 @@ Public Class frmMain
             lvwMain.Items.Add(subItem)
         Next
         ' An empty year leaves the list disabled.
-        lvwMain.Enabled = IIf(lvwMain.Items.Count = 0, False, True)
+        lvwMain.Enabled = lvwMain.Items.Count > 0
     End Sub
 
     ''' <summary>
@@ -584,8 +582,8 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
         Else
             ' The last mark is the one at the highest index of the subject's child rows, in the
             ' order the relation returns them.
-            Dim Peta As Integer = activeSubject.GetChildRows("tbSubject_tbMark").Length - 1
-            activeSubject.GetChildRows("tbSubject_tbMark")(Peta).Delete()
+            Dim lastIndex As Integer = activeSubject.GetChildRows("tbSubject_tbMark").Length - 1
+            activeSubject.GetChildRows("tbSubject_tbMark")(lastIndex).Delete()
             LoadSubjectMarks()
         End If
     End Sub
@@ -627,7 +625,7 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
         ciRemoveMark.Enabled = selected
         If selected Then
             ' Removing a mark is allowed only when the subject's marks column is not empty.
-            selected = IIf(e.Item.SubItems(1).Text = "", False, True)
+            selected = e.Item.SubItems(1).Text <> ""
             miMarkRemove.Enabled = selected
             ciRemoveMark.Enabled = selected
 
@@ -770,19 +768,19 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
         ' regard to case and creating whatever is missing in this database.
         For Each rUser As DataRow In addDS.Tables("tbUser").Rows
             'hledam shodu uživatele v database
-            Dim uhit As Boolean = False
+            Dim userHit As Boolean = False
             Dim mUser As DataRow
             ' Looks for a user with the same name here; if there is none, a new user row is
             ' created below with the current database version.
             For Each tmp As DataRow In DS.Tables("tbUser").Rows
                 If LCase$(tmp("uUser").ToString) = LCase$(rUser("uUser").ToString) Then
-                    uhit = True
+                    userHit = True
                     mUser = tmp
                     Exit For
                 End If
             Next
             'pokud neexistuje, pridam
-            If Not uhit Then
+            If Not userHit Then
                 mUser = DS.Tables("tbUser").NewRow
                 mUser("uVersion") = DatabaseVersion
                 mUser("uUser") = rUser("uUser").ToString
@@ -792,16 +790,16 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
             ' Years are matched only among the matched user's years, so the same year under two
             ' users stays separate.
             For Each rYear As DataRow In rUser.GetChildRows("tbUser_tbYear")
-                Dim yhit As Boolean = False
+                Dim yearHit As Boolean = False
                 Dim mYear As DataRow
                 For Each rY As DataRow In mUser.GetChildRows("tbUser_tbYear")
                     If LCase$(rY("yYear").ToString) = LCase$(rYear("yYear").ToString) Then
-                        yhit = True
+                        yearHit = True
                         mYear = rY
                         Exit For
                     End If
                 Next
-                If Not yhit Then
+                If Not yearHit Then
                     mYear = DS.Tables("tbYear").NewRow
                     mYear("yuID") = mUser("uID")
                     mYear("yYear") = rYear("yYear")
@@ -810,17 +808,17 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
 
                 ' Subjects are matched only inside the matched year.
                 For Each rSubject As DataRow In rYear.GetChildRows("tbYear_tbSubject")
-                    Dim shit As Boolean = False
+                    Dim subjectHit As Boolean = False
                     Dim mSubject As DataRow
                     For Each rS As DataRow In mYear.GetChildRows("tbYear_tbSubject")
                         If LCase$(rS("sSubject").ToString) = LCase$(rSubject("sSubject").ToString) Then
-                            shit = True
+                            subjectHit = True
                             mSubject = rS
                             Exit For
                         End If
                     Next
 
-                    If Not shit Then
+                    If Not subjectHit Then
                         mSubject = DS.Tables("tbSubject").NewRow
                         mSubject("syID") = mYear("yID")
                         mSubject("sSubject") = rSubject("sSubject")
@@ -831,19 +829,19 @@ Start:  newMark = InputBox("Vložte novou známku z vybraného předmětu:" & NR
                     ' left; each target mark stands for one source mark.
                     Dim mMarks As New ArrayList(mSubject.GetChildRows("tbSubject_tbMark"))
                     For Each rMark As DataRow In rSubject.GetChildRows("tbSubject_tbMark")
-                        Dim mhit As Boolean = False
+                        Dim markHit As Boolean = False
                         Dim mMark As DataRow
                         ' Only the target's marks from before the merge are looked at, and a matched
                         ' one is taken out; source marks 1, 1, 2 into a subject with 1 give 1, 1, 2.
                         For Each rM As DataRow In mMarks
                             If LCase$(rM("mMark").ToString) = LCase$(rMark("mMark").ToString) Then
-                                mhit = True
+                                markHit = True
                                 mMark = rM
                                 Exit For
                             End If
                         Next
-                        If mhit Then mMarks.Remove(mMark)
-                        If Not mhit Then
+                        If markHit Then mMarks.Remove(mMark)
+                        If Not markHit Then
                             mMark = DS.Tables("tbMark").NewRow
                             mMark("msID") = mSubject("sID")
                             mMark("mMark") = rMark("mMark")
