@@ -57,11 +57,11 @@ Public Class frmMain
     ''' runs from outside the folder it is removing.
     ''' </summary>
     Public Sub New()
-        Dim cmbCmdArgs() As String = System.Environment.GetCommandLineArgs
-        If cmbCmdArgs.Length > 1 Then
+        Dim CmdArgs() As String = System.Environment.GetCommandLineArgs
+        If CmdArgs.Length > 1 Then
             ' The argument arrives as "/" followed by the quoted folder. GetCommandLineArgs
             ' removes the quotes, so dropping the first character leaves the bare path.
-            defDir = Strings.Right(cmbCmdArgs(1), Len(cmbCmdArgs(1)) - 1)
+            defDir = Strings.Right(CmdArgs(1), Len(CmdArgs(1)) - 1)
         Else
             Dim SysTempDir As String
             Dim Answer As Integer, tempDir As String
@@ -80,7 +80,7 @@ Public Class frmMain
                 .FileName = tempDir
                 defDir = GetPath(System.Windows.Forms.Application.ExecutablePath)
                 ' This is the "/" prefix that is stripped on the second start.
-                .Arguments = "/" & Chr(34) & defDir & Chr(34)
+                .Arguments = "/" & ControlChars.Quote & defDir & ControlChars.Quote
             End With
             myProcess.Start()
             End
@@ -102,7 +102,6 @@ Public Class frmMain
             System.Reflection.Assembly.GetExecutingAssembly.Location)
         ' Appends the uninstaller's own major.minor file version to the label.
         lblMadeBy.Text = lblMadeBy.Text & " " & sInfo.FileMajorPart & "." & sInfo.FileMinorPart
-        sInfo = Nothing
 
         ' Načtení parametrů
         loadFiles()
@@ -129,7 +128,7 @@ Public Class frmMain
         txtWelcome.SelectionLength = 0
         ' With automatic language on, Czech is chosen only when the system locale's English
         ' language name is exactly "Czech".
-        If autoLge = True Then defLge = IIf(GetLocalLge() = "Czech", True, False)
+        If autoLge = True Then defLge = (GetLocalLge() = "Czech")
         If IsDir(defDir) = False Then
             MessageBox.Show(IIf(defLge, "Nenalezena cesta k programu " & appName & ".", Nothing) & _
                             IIf(defLge = False, "Path to program " & appName & " was not found.", Nothing), _
@@ -149,13 +148,13 @@ Public Class frmMain
                 If IsDir(sPath) Then
                     ' GetFiles does not search subfolders, so only files directly in that folder
                     ' match.
-                    Dim inetDir() As String = IO.Directory.GetFiles(sPath, ("*." & sFiles(s).Extension))
-                    Dim fFile As String, inetUB As Integer
-                    For Each fFile In inetDir
-                        inetUB = UBound(sFiles) + 1
-                        ReDim Preserve sFiles(inetUB)
-                        sFiles(inetUB) = sFiles(s)
-                        sFiles(inetUB).Name = GetName(fFile, False)
+                    Dim dirFiles() As String = IO.Directory.GetFiles(sPath, ("*." & sFiles(s).Extension))
+                    Dim fFile As String, dirUB As Integer
+                    For Each fFile In dirFiles
+                        dirUB = UBound(sFiles) + 1
+                        ReDim Preserve sFiles(dirUB)
+                        sFiles(dirUB) = sFiles(s)
+                        sFiles(dirUB).Name = GetName(fFile, False)
                     Next
                 End If
                 ' With an empty Destination the wildcard entry itself is later skipped, because
@@ -186,7 +185,7 @@ Public Class frmMain
                 If s = 0 Then
                     If myFile Then
                         defVer = GetVersion(sPath, 3)
-                        myFile = IIf(CompareVersions(sFiles(s).Version, defVer) = 0, True, False)
+                        myFile = (CompareVersions(sFiles(s).Version, defVer) = 0)
                     End If
 
                     If myFile = False Then
@@ -387,9 +386,9 @@ Public Class frmMain
         If Not EnableSwitch Then EnableSwitch = True : TabControl.SelectedIndex = setPge
         EnableSwitch = False
         ' Universal Buttons
-        btnBack.Visible = IIf(setPge = 0 Or setPge = 3, False, True)
+        btnBack.Visible = Not (setPge = 0 Or setPge = 3)
         btnNext.Text = IIf(setPge = 2, lInstall, IIf(setPge = 3, lFinish, lNext))
-        btnNext.Enabled = IIf(setPge = 3, False, True)
+        btnNext.Enabled = setPge <> 3
         ' Page 3 locks the form against closing and starts the worker. The Next button stays
         ' disabled until RunWorkerCompleted.
         If setPge = 3 Then Konec = -1 : bgwUninstall.RunWorkerAsync()
@@ -572,7 +571,7 @@ Public Class frmMain
         Uninstall(worker, e)
     End Sub
 
-    Private Sub bgwInstall_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwUninstall.ProgressChanged
+    Private Sub bgwUninstall_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgwUninstall.ProgressChanged
         pgbInstall.Value = e.ProgressPercentage
     End Sub
 
@@ -580,7 +579,7 @@ Public Class frmMain
     ''' Runs on the UI thread after Uninstall returns or stops on an error, which it then shows in
     ''' place of the removal message. Setting Konec to 1 lets End close the form without a question.
     ''' </summary>
-    Private Sub bgwInstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
+    Private Sub bgwUninstall_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwUninstall.RunWorkerCompleted
         ' Reset shared memory
         ZJShareMem.ResetMemory()
         If e.Error IsNot Nothing Then
@@ -601,7 +600,7 @@ Public Class frmMain
     ''' deletion, because the database files may be removed next.
     ''' </summary>
     Private Sub Uninstall(ByVal worker As System.ComponentModel.BackgroundWorker, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim myFile As mySourceFiles, delFiles As Boolean, respFile As String
+        Dim myFile As mySourceFiles, delFiles As Boolean
         Dim i As Integer, Count As Integer, All As Integer, dirColl As New ArrayList
         If chkBackup.Checked Then
             SetText(IIf(defLge, "Probíhá záloha databází...", Nothing) & IIf(defLge = False, "Databases are backuping...", Nothing))
@@ -617,7 +616,7 @@ Public Class frmMain
         For Each myFile In sFiles
             delFiles = IsFile(myFile.Destination)
             ' A file lying directly in the Windows system folder is never deleted.
-            If delFiles Then delFiles = IIf(GetPath(myFile.Destination) = Environment.GetFolderPath(Environment.SpecialFolder.System), False, True)
+            If delFiles Then delFiles = GetPath(myFile.Destination) <> Environment.GetFolderPath(Environment.SpecialFolder.System)
             ' Database files are deleted only when the user ticked removal.
             If delFiles And myFile.Database Then delFiles = chkRemove.Checked
             If delFiles Then KillFile(myFile.Destination)
